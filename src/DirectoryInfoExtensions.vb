@@ -136,7 +136,7 @@ Module DirectoryInfoExtensions
         ''' <remarks></remarks>
         Public ReadOnly Property Progress As Double
             Get
-                Return Total \ Count
+                Return Count / Total
             End Get
         End Property
 

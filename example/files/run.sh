@@ -1,0 +1,2 @@
+#!/bin/sh
+echo "Example App is running."
