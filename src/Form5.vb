@@ -4,7 +4,7 @@ Public Class Form5
     ''' </summary>
     Dim SettingsINI As New IniFile(Environment.CurrentDirectory & "\ELDELOR.INI")
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label5.Text = SettingsINI.GetString("Options", "watermark", Label5.Text)
 
         ' The sentinel default means the TitleVar key is missing.
