@@ -146,7 +146,7 @@ Module DirectoryInfoExtensions
             End Get
         End Property
 
-        Public ReadOnly Property Progressed1() As String
+        Public ReadOnly Property ProgressTotal() As String
             Get
                 Return String.Format("{0}", Total)
             End Get
